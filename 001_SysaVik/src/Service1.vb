@@ -14,8 +14,8 @@ Public Class Service1
     Private components As System.ComponentModel.IContainer
     Private WithEvents webServer As SimpleWebServer
     Private sw As IO.StreamWriter
-    Private appDataPath As String = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\Time & Attendance Mgr\"
-    Private appPath As String = AppDomain.CurrentDomain.BaseDirectory
+    Private appDataPath As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "Time & Attendance Mgr") & IO.Path.DirectorySeparatorChar
+    Private appPath As String = AppDomain.CurrentDomain.BaseDirectory.TrimEnd(IO.Path.DirectorySeparatorChar) & IO.Path.DirectorySeparatorChar
     Private WithEvents fsw As IO.FileSystemWatcher
     Private httpPort As Integer = 0
     Private roundEvents As Boolean = False
@@ -549,8 +549,8 @@ Public Class Service1
         Dbg("Sending response back to web user")
         Try
             Dim arrOutputBytes As Byte() = System.Text.Encoding.[Default].GetBytes(textToSend)
-            context.Response.OutputStream.Write(arrOutputBytes, 0, arrOutputBytes.Length)
             context.Response.StatusCode = 200
+            context.Response.OutputStream.Write(arrOutputBytes, 0, arrOutputBytes.Length)
             context.Response.OutputStream.Close()
         Catch ex As Exception
             Dbg("Failed to send response back to web user: " & ex.Message)
@@ -575,7 +575,7 @@ Public Class Service1
         End Select
 
         Dim dtReturn As DateTime
-        dtReturn = Date.MinValue.Add(New TimeSpan(0, CInt(tsAdder.TotalMinutes) \ minutes * minutes, 0))
+        dtReturn = Date.MinValue.Add(New TimeSpan(0, (CInt(tsAdder.TotalMinutes) \ minutes) * minutes, 0))
         dtReturn = dtReturn.AddSeconds(secondsToStrip)
         Return dtReturn
     End Function
