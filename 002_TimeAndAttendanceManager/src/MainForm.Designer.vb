@@ -129,6 +129,7 @@ Partial Class MainForm
         '
         'EventsGrid
         '
+        Me.EventsGrid.AllowUserToAddRows = False
         Me.EventsGrid.DataSource = Me.EventsBindingSource
         Me.EventsGrid.Dock = System.Windows.Forms.DockStyle.Fill
         Me.EventsGrid.Name = "EventsGrid"

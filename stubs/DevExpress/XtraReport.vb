@@ -187,7 +187,7 @@ Namespace XtraReports.UI
                     Dim x As Single = bounds.X
                     For Each cell As XRTableCell In tableRow.Cells
                         Dim cellWidth As Single = CSng(bounds.Width * cell.Weight / tableRow.Cells.Sum(Function(c) c.Weight))
-                        PrintControl(cell, New RectangleF(x, y, cellWidth, rowHeight), {cell, tableRow}.Concat(parents).ToArray(), printed, groupRows, allRows)
+                        PrintControl(cell, New RectangleF(x, y, cellWidth, rowHeight), New XRControl() {cell, tableRow}.Concat(parents).ToArray(), printed, groupRows, allRows)
                         x += cellWidth
                     Next
                     y += rowHeight
