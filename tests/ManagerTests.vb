@@ -34,7 +34,7 @@ Public Class ManagerTests
     Public Sub M1_TheProgramOpensMainForm()
         Dim form = OpenMainForm()
         Assert.True(form.Visible)
-        Assert.Same(form.Employees, form.EmployeesGrid.DataSource)
+        Assert.Same(form.Employees, form.EmployeesBindingSource.DataSource)
         Assert.True(File.Exists(SharedFolder.FilePath("Events.sdf")))
     End Sub
 

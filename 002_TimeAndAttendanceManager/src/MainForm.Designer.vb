@@ -25,6 +25,7 @@ Partial Class MainForm
         Me.components = New System.ComponentModel.Container()
         Me.ToolPanel = New System.Windows.Forms.FlowLayoutPanel()
         Me.SaveButton = New System.Windows.Forms.Button()
+        Me.AddEmployeeButton = New System.Windows.Forms.Button()
         Me.EmployeeListButton = New System.Windows.Forms.Button()
         Me.PayrollButton = New System.Windows.Forms.Button()
         Me.FromLabel = New System.Windows.Forms.Label()
@@ -35,6 +36,7 @@ Partial Class MainForm
         Me.EmployeesTab = New System.Windows.Forms.TabPage()
         Me.EmployeesGrid = New System.Windows.Forms.DataGridView()
         Me.EventsTab = New System.Windows.Forms.TabPage()
+        Me.EmployeesBindingSource = New System.Windows.Forms.BindingSource(Me.components)
         Me.EventsGrid = New System.Windows.Forms.DataGridView()
         Me.EventsBindingSource = New System.Windows.Forms.BindingSource(Me.components)
         Me.EventsDataSet = New Time_And_Attendance_Manager.EventsDataSet()
@@ -48,6 +50,7 @@ Partial Class MainForm
         Me.ToolPanel.SuspendLayout()
         Me.Tabs.SuspendLayout()
         CType(Me.EmployeesGrid, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.EmployeesBindingSource, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.EventsGrid, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.EventsBindingSource, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.EventsDataSet, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -57,7 +60,7 @@ Partial Class MainForm
         '
         'ToolPanel
         '
-        Me.ToolPanel.Controls.AddRange(New System.Windows.Forms.Control() {Me.SaveButton, Me.EmployeeListButton, Me.PayrollButton, Me.FromLabel, Me.FromDatePicker, Me.ToLabel, Me.ToDatePicker})
+        Me.ToolPanel.Controls.AddRange(New System.Windows.Forms.Control() {Me.SaveButton, Me.AddEmployeeButton, Me.EmployeeListButton, Me.PayrollButton, Me.FromLabel, Me.FromDatePicker, Me.ToLabel, Me.ToDatePicker})
         Me.ToolPanel.Dock = System.Windows.Forms.DockStyle.Top
         Me.ToolPanel.Height = 34
         Me.ToolPanel.Name = "ToolPanel"
@@ -66,6 +69,12 @@ Partial Class MainForm
         '
         Me.SaveButton.Name = "SaveButton"
         Me.SaveButton.Text = "Save"
+        '
+        'AddEmployeeButton
+        '
+        Me.AddEmployeeButton.AutoSize = True
+        Me.AddEmployeeButton.Name = "AddEmployeeButton"
+        Me.AddEmployeeButton.Text = "Add Employee"
         '
         'EmployeeListButton
         '
@@ -118,8 +127,14 @@ Partial Class MainForm
         '
         'EmployeesGrid
         '
+        Me.EmployeesGrid.AllowUserToAddRows = False
+        Me.EmployeesGrid.DataSource = Me.EmployeesBindingSource
         Me.EmployeesGrid.Dock = System.Windows.Forms.DockStyle.Fill
         Me.EmployeesGrid.Name = "EmployeesGrid"
+        '
+        'EmployeesBindingSource
+        '
+        Me.EmployeesBindingSource.DataSource = GetType(Time_And_Attendance_Manager.MainForm.Employee)
         '
         'EventsTab
         '
@@ -197,6 +212,7 @@ Partial Class MainForm
         Me.ToolPanel.PerformLayout()
         Me.Tabs.ResumeLayout(False)
         CType(Me.EmployeesGrid, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.EmployeesBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.EventsGrid, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.EventsBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.EventsDataSet, System.ComponentModel.ISupportInitialize).EndInit()
@@ -207,6 +223,7 @@ Partial Class MainForm
     End Sub
     Friend WithEvents ToolPanel As System.Windows.Forms.FlowLayoutPanel
     Friend WithEvents SaveButton As System.Windows.Forms.Button
+    Friend WithEvents AddEmployeeButton As System.Windows.Forms.Button
     Friend WithEvents EmployeeListButton As System.Windows.Forms.Button
     Friend WithEvents PayrollButton As System.Windows.Forms.Button
     Friend WithEvents FromLabel As System.Windows.Forms.Label
@@ -216,6 +233,7 @@ Partial Class MainForm
     Friend WithEvents Tabs As System.Windows.Forms.TabControl
     Friend WithEvents EmployeesTab As System.Windows.Forms.TabPage
     Friend WithEvents EmployeesGrid As System.Windows.Forms.DataGridView
+    Friend WithEvents EmployeesBindingSource As System.Windows.Forms.BindingSource
     Friend WithEvents EventsTab As System.Windows.Forms.TabPage
     Friend WithEvents EventsGrid As System.Windows.Forms.DataGridView
     Friend WithEvents EventsBindingSource As System.Windows.Forms.BindingSource

@@ -58,7 +58,7 @@ Public Class MainForm
                 Employees = New BindingList(Of Employee)(CType(New Xml.Serialization.XmlSerializer(GetType(List(Of Employee))).Deserialize(reader), List(Of Employee)))
             End Using
         End If
-        EmployeesGrid.DataSource = Employees
+        EmployeesBindingSource.DataSource = Employees
         FillEvents()
 
         WebPortUpDown.Value = My.Settings.WebPort
@@ -113,6 +113,11 @@ Public Class MainForm
         IO.File.Delete(appDataPath & "Websettings.txt")
         IO.File.WriteAllText(appDataPath & "Websettings.txt", My.Settings.WebPort & "," & My.Settings.RoundEvents & "," & My.Settings.RoundToMinutes & "~" &
             String.Join(",", Employees.Where(Function(emp) emp.IsActive).Select(Function(emp) emp.CardNum & "," & emp.EmployeeId)))
+    End Sub
+
+    Private Sub AddEmployeeButton_Click(sender As Object, e As EventArgs) Handles AddEmployeeButton.Click
+        Tabs.SelectedTab = EmployeesTab
+        EmployeesBindingSource.AddNew()
     End Sub
 
     Private Sub EmployeeListButton_Click(sender As Object, e As EventArgs) Handles EmployeeListButton.Click

@@ -110,7 +110,7 @@ Namespace XtraReports.UI
         ''' <summary>Shows the document in a plain window; a click on a printed control raises its PreviewClick.</summary>
         Public Sub ShowPreview()
             If documentsCreated = 0 Then CreateDocument()
-            preview = New Form With {.Text = If(Bookmark, Me.GetType().Name), .AutoScroll = True, .Width = If(Landscape, PageHeight, PageWidth) + 40, .Height = 700}
+            preview = New Form With {.Text = If(Bookmark, Me.GetType().Name), .AutoScroll = True, .Width = If(Landscape, Math.Max(PageWidth, PageHeight), PageWidth) + 40, .Height = 700}
             ShowDocument()
             preview.Show()
         End Sub
