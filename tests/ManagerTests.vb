@@ -70,6 +70,10 @@ Public Class ManagerTests
             Threading.Thread.Sleep(100)
         Next
         Assert.Equal({CByte(1), CByte(0)}, form.EventsDataSet.Events.OrderBy(Function(e) e.TimeStamp).Select(Function(e) e.EventType))
+
+        form.EventsDataSet.Events.OrderBy(Function(e) e.TimeStamp).Last().EventType = 2
+        form.SaveButton.PerformClick()
+        Assert.Equal({CByte(1), CByte(2)}, SharedFolder.EventRows().Select(Function(r) r(1)))
     End Sub
 
     <Fact>
