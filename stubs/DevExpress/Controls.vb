@@ -54,8 +54,6 @@ Namespace XtraReports.UI
     Public Class XRControlStyle
         Inherits Formatting
         Public Property Name As String
-        Public Property Padding As PaddingInfo
-        Public Property TextAlignment As TextAlignment
     End Class
 
     Public Class FormattingRule

@@ -32,14 +32,12 @@ End Class
 
 Public Class SqlCeParameter
     Public Property ParameterName As String
-    Public Property SqlDbType As SqlDbType
     Public Property SourceColumn As String
     Public Property SourceVersion As DataRowVersion = DataRowVersion.Current
     Public Property Value As Object
 
     Public Sub New(parameterName As String, dbType As SqlDbType)
         Me.ParameterName = parameterName
-        Me.SqlDbType = dbType
     End Sub
 
     Public Sub New(parameterName As String, dbType As SqlDbType, size As Integer, direction As ParameterDirection, isNullable As Boolean, precision As Byte, scale As Byte, sourceColumn As String, sourceVersion As DataRowVersion, value As Object)
