@@ -72,8 +72,16 @@ Public Class ManagerTests
         Assert.Equal({CByte(1), CByte(0)}, form.EventsDataSet.Events.OrderBy(Function(e) e.TimeStamp).Select(Function(e) e.EventType))
 
         form.EventsDataSet.Events.OrderBy(Function(e) e.TimeStamp).Last().EventType = 2
+        form.AddEventButton.PerformClick()
+        form.EventsGrid.CurrentCell = form.EventsGrid.Rows(2).Cells(0)
+        Dim added = CType(form.EventsGrid.CurrentRow.DataBoundItem, Data.DataRowView)
+        added("TimeStamp") = #12/2/2026 8:00:00 AM#
+        added("ReaderExtension") = 999S
+        added("EventType") = 3
+        added("CardOrFobNumber") = 102L
         form.SaveButton.PerformClick()
-        Assert.Equal({CByte(1), CByte(2)}, SharedFolder.EventRows().Select(Function(r) r(1)))
+        Assert.Equal({CByte(1), CByte(2), CByte(3)}, SharedFolder.EventRows().Select(Function(r) r(1)))
+        Assert.Equal(102L, SharedFolder.EventRows().Last()(0))
     End Sub
 
     <Fact>

@@ -26,6 +26,7 @@ Partial Class MainForm
         Me.ToolPanel = New System.Windows.Forms.FlowLayoutPanel()
         Me.SaveButton = New System.Windows.Forms.Button()
         Me.AddEmployeeButton = New System.Windows.Forms.Button()
+        Me.AddEventButton = New System.Windows.Forms.Button()
         Me.EmployeeListButton = New System.Windows.Forms.Button()
         Me.PayrollButton = New System.Windows.Forms.Button()
         Me.FromLabel = New System.Windows.Forms.Label()
@@ -60,7 +61,7 @@ Partial Class MainForm
         '
         'ToolPanel
         '
-        Me.ToolPanel.Controls.AddRange(New System.Windows.Forms.Control() {Me.SaveButton, Me.AddEmployeeButton, Me.EmployeeListButton, Me.PayrollButton, Me.FromLabel, Me.FromDatePicker, Me.ToLabel, Me.ToDatePicker})
+        Me.ToolPanel.Controls.AddRange(New System.Windows.Forms.Control() {Me.SaveButton, Me.AddEmployeeButton, Me.AddEventButton, Me.EmployeeListButton, Me.PayrollButton, Me.FromLabel, Me.FromDatePicker, Me.ToLabel, Me.ToDatePicker})
         Me.ToolPanel.Dock = System.Windows.Forms.DockStyle.Top
         Me.ToolPanel.Height = 34
         Me.ToolPanel.Name = "ToolPanel"
@@ -75,6 +76,12 @@ Partial Class MainForm
         Me.AddEmployeeButton.AutoSize = True
         Me.AddEmployeeButton.Name = "AddEmployeeButton"
         Me.AddEmployeeButton.Text = "Add Employee"
+        '
+        'AddEventButton
+        '
+        Me.AddEventButton.AutoSize = True
+        Me.AddEventButton.Name = "AddEventButton"
+        Me.AddEventButton.Text = "Add Event"
         '
         'EmployeeListButton
         '
@@ -224,6 +231,7 @@ Partial Class MainForm
     Friend WithEvents ToolPanel As System.Windows.Forms.FlowLayoutPanel
     Friend WithEvents SaveButton As System.Windows.Forms.Button
     Friend WithEvents AddEmployeeButton As System.Windows.Forms.Button
+    Friend WithEvents AddEventButton As System.Windows.Forms.Button
     Friend WithEvents EmployeeListButton As System.Windows.Forms.Button
     Friend WithEvents PayrollButton As System.Windows.Forms.Button
     Friend WithEvents FromLabel As System.Windows.Forms.Label

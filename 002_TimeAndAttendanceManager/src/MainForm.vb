@@ -120,6 +120,11 @@ Public Class MainForm
         EmployeesBindingSource.AddNew()
     End Sub
 
+    Private Sub AddEventButton_Click(sender As Object, e As EventArgs) Handles AddEventButton.Click
+        Tabs.SelectedTab = EventsTab
+        EventsBindingSource.AddNew()
+    End Sub
+
     Private Sub EmployeeListButton_Click(sender As Object, e As EventArgs) Handles EmployeeListButton.Click
         Dim report As New ReportEmployees
         report.BindingSource1.DataSource = Employees
