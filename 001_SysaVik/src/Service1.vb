@@ -342,8 +342,10 @@ Public Class Service1
 
             'to avoid errors in the log file -- when you load any webpage, the browser
             'automatically goes to that page + "/favicon.ico" and tries to
-            'download the icon. So we'll catch that here and exit
+            'download the icon. So we'll catch that here, answer that there is none and exit
             If context.Request.RawUrl.ToLower.Contains("favicon") Then
+                context.Response.StatusCode = 404
+                context.Response.Close()
                 Exit Sub
             End If
 
@@ -365,7 +367,7 @@ Public Class Service1
 
                 'Put variables and data from web request into a dictionary
                 Dim requestVariables As New Dictionary(Of String, String)
-                SplitStringElementsIntoDictionary(context.Request.RawUrl.Substring(context.Request.RawUrl.LastIndexOf("/") + 1), requestVariables)
+                SplitStringElementsIntoDictionary(context.Request.RawUrl.Substring(context.Request.RawUrl.LastIndexOf("/") + 1).TrimStart("?"c), requestVariables)
                 SplitStringElementsIntoDictionary(requestString, requestVariables)
 
                 If Not requestVariables.ContainsKey("fobnum") AndAlso Not requestVariables.ContainsKey("eventtype") Then
@@ -447,6 +449,7 @@ Public Class Service1
                     transaction.Commit(CommitMode.Immediate)
                 Catch ex As Exception
                     Dbg("Failed to add web login event to database: " & ex.Message)
+                    dbConnection.Close()
                     SendWebResponse(context, AddLeadingTextToWebForm(webLoginHtml, "There was an issue with the internal database. Please try again later or contact an administrator for assistance."))
                     Exit Sub
                 End Try
@@ -461,10 +464,12 @@ Public Class Service1
 
             Catch ex As Exception
                 Dbg("Error processing web request: " & ex.Message)
+                SendWebResponse(context, AddLeadingTextToWebForm(webLoginHtml, "There was an issue processing your request. Please try again later or contact an administrator for assistance."))
             End Try
 
         Catch ex As Exception
             Dbg("General error processing web request: " & ex.Message)
+            SendWebResponse(context, AddLeadingTextToWebForm(webLoginHtml, "There was an issue processing your request. Please try again later or contact an administrator for assistance."))
         End Try
 
     End Sub
@@ -601,7 +606,7 @@ Public Class Service1
         Dim requestVariables As String() = request.Split(CChar("&"))
         For Each vb As String In requestVariables
             Dim splitString As String() = vb.Split(CChar("="))
-            dict.Add(splitString(0), splitString(1))
+            dict(splitString(0)) = If(splitString.Length > 1, splitString(1), "")
         Next
     End Sub
 
