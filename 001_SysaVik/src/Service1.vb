@@ -240,7 +240,7 @@ Public Class Service1
                 webLoginHtml = IO.File.ReadAllText(appDataPath & "Webform.html")
                 Dbg("Webform.html contents: " & webLoginHtml)
 
-                Dim settingsRead As String() = IO.File.ReadAllText(appDataPath & "Websettings.txt").Split(CChar("~"))
+                Dim settingsRead As String() = IO.File.ReadAllText(appDataPath & "Websettings.txt").Split("~"c)
 
                 Dim portConfig As String = settingsRead(0)
                 Dim portConfigSplit As String() = portConfig.Split(","c)
@@ -523,7 +523,8 @@ Public Class Service1
                         currentPosition += 1
                     End If
                 End If
-            Loop While (InlineAssignHelper(bytesRead, stream.Read(currentByteArray, currentPosition, currentByteArray.Length - currentPosition))) > 0
+                bytesRead = stream.Read(currentByteArray, currentPosition, currentByteArray.Length - currentPosition)
+            Loop While bytesRead > 0
 
 
             Dim returnByteArray As Byte() = currentByteArray
@@ -542,11 +543,6 @@ Public Class Service1
                 stream.Position = streamLength
             End If
         End Try
-    End Function
-
-    Private Shared Function InlineAssignHelper(Of T)(ByRef target As T, value As T) As T
-        target = value
-        Return value
     End Function
 
     Private Sub SendWebResponse(ByRef context As System.Net.HttpListenerContext, ByVal textToSend As String)
@@ -603,9 +599,9 @@ Public Class Service1
             Exit Sub
         End If
 
-        Dim requestVariables As String() = request.Split(CChar("&"))
-        For Each vb As String In requestVariables
-            Dim splitString As String() = vb.Split(CChar("="))
+        Dim requestVariables As String() = request.Split("&"c)
+        For Each requestVariable As String In requestVariables
+            Dim splitString As String() = requestVariable.Split("="c)
             dict(splitString(0)) = If(splitString.Length > 1, splitString(1), "")
         Next
     End Sub
