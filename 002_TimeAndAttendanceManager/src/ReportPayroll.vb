@@ -15,7 +15,7 @@ Public Class ReportPayroll
     ''' group is paid at one set of rates. For example, 40.5 regular hours at 15 and 2.2 overtime
     ''' hours at 22.5 give 607.50 + 49.50 = 657.00.
     ''' </summary>
-    Private Sub GroupGrossPayXrLabel_SummaryGetResult(
+    Private Sub GroupGrossPay_SummaryGetResult(
        ByVal sender As Object, ByVal e As SummaryGetResultEventArgs) _
        Handles GroupGrossPay.SummaryGetResult
 
@@ -29,7 +29,7 @@ Public Class ReportPayroll
         e.Handled = True
     End Sub
 
-    Private Sub TotalGrossPayXrLabel_SummaryGetResult(
+    Private Sub TotalGrossPay_SummaryGetResult(
        ByVal sender As Object, ByVal e As SummaryGetResultEventArgs) _
        Handles TotalGrossPay.SummaryGetResult
         ' Only reports the group results already added to totalPay, so it must run after every
