@@ -31,7 +31,7 @@ Public Class ManagerTests
     End Sub
 
     <Fact>
-    Public Sub M1_TheProgramOpensMainForm()
+    Public Sub TheProgramOpensMainForm()
         Dim form = OpenMainForm()
         Assert.True(form.Visible)
         Assert.Same(form.Employees, form.EmployeesBindingSource.DataSource)
@@ -39,7 +39,7 @@ Public Class ManagerTests
     End Sub
 
     <Fact>
-    Public Sub M2_EmployeesAreSavedAndLoadedBack()
+    Public Sub EmployeesAreSavedAndLoadedBack()
         Dim form = OpenMainForm(NewEmployee("Adams", "Ann", "101", "5551", 20D, "Shop"))
         form.SaveButton.PerformClick()
 
@@ -49,7 +49,7 @@ Public Class ManagerTests
     End Sub
 
     <Fact>
-    Public Sub M3_EventsAreSavedThroughTheAdapterAndRefreshedWhenTheServiceSaysSo()
+    Public Sub EventsAreSavedThroughTheAdapterAndRefreshedWhenTheServiceSaysSo()
         Dim form = OpenMainForm()
         AddEvent(form, 101, 1, #12/1/2026 8:00:00 AM#)
         form.SaveButton.PerformClick()
@@ -85,7 +85,7 @@ Public Class ManagerTests
     End Sub
 
     <Fact>
-    Public Sub M4_WrittenWebSettingsLetTheServiceClockInByCard()
+    Public Sub WrittenWebSettingsLetTheServiceClockInByCard()
         Dim form = OpenMainForm(NewEmployee("Adams", "Ann", "101", "5551", 20D, "Shop"),
                                 NewEmployee("Brown", "Bob", "102", "", 15D, "Office"))
         form.WebPortUpDown.Value = 18401
@@ -104,7 +104,7 @@ Public Class ManagerTests
     End Sub
 
     <Fact>
-    Public Sub M5_EmployeeListSortsByTheClickedHeaderAndCounts()
+    Public Sub EmployeeListSortsByTheClickedHeaderAndCounts()
         Dim form = OpenMainForm(NewEmployee("Brown", "Bob", "102", "", 15D, "Office"),
                                 NewEmployee("Adams", "Ann", "101", "5551", 20D, "Shop"),
                                 NewEmployee("Clark", "Cy", "103", "", 18D, "Bakery"))
@@ -132,7 +132,7 @@ Public Class ManagerTests
     End Sub
 
     <Fact>
-    Public Sub M6_PayrollPricesEachGroupFromItsHoursAndTotalsThem()
+    Public Sub PayrollPricesEachGroupFromItsHoursAndTotalsThem()
         Dim form = OpenMainForm(NewEmployee("Adams", "Ann", "101", "5551", 20D, "Shop"),
                                 NewEmployee("Brown", "Bob", "7", "", 15D, "Office"))
         AddEvent(form, 101, 1, #12/1/2026 8:00:00 AM#)

@@ -43,7 +43,7 @@ Public Class ServiceTests
     End Function
 
     <Fact>
-    Public Sub S1_StartCopiesDatabaseRotatesLogsAndServesOnThePortStopEndsIt()
+    Public Sub StartCopiesDatabaseRotatesLogsAndServesOnThePortStopEndsIt()
         File.WriteAllText(SharedFolder.FilePath("websvcdebug1.log"), "earlier run")
         SharedFolder.WriteSettings("18301,False,0~,7")
 
@@ -58,7 +58,7 @@ Public Class ServiceTests
     End Sub
 
     <Fact>
-    Public Sub S1_NoServerOnPortZeroOrOnAPortInUse()
+    Public Sub NoServerOnPortZeroOrOnAPortInUse()
         SharedFolder.WriteSettings("0,False,0~,7")
         service.Start()
         Assert.Contains("not starting web server", Log())
@@ -75,14 +75,14 @@ Public Class ServiceTests
     End Sub
 
     <Fact>
-    Public Sub S2_RequestWithoutFieldsGetsTheFormAsItIs()
+    Public Sub RequestWithoutFieldsGetsTheFormAsItIs()
         SharedFolder.WriteSettings("18303,False,0~,7")
         service.Start()
         Assert.Equal(SharedFolder.Form, Post(18303, "other=1"))
     End Sub
 
     <Fact>
-    Public Sub S3_ClockInByCardAddsTheEmployeesEventAndNotifiesTheManager()
+    Public Sub ClockInByCardAddsTheEmployeesEventAndNotifiesTheManager()
         SharedFolder.WriteSettings("18304,False,0~5551,101,,102")
         service.Start()
         Using pipe As New Pipes.NamedPipeServerStream("TimeAndAttendanceManager", Pipes.PipeDirection.In)
@@ -103,7 +103,7 @@ Public Class ServiceTests
     End Sub
 
     <Fact>
-    Public Sub S3_CardAndEmployeeNumberBothGiveTheEmployeeNumber()
+    Public Sub CardAndEmployeeNumberBothGiveTheEmployeeNumber()
         SharedFolder.WriteSettings("18305,False,0~5551,101,,102")
         service.Start()
         Post(18305, "fobnum=5551&eventtype=In")
@@ -113,7 +113,7 @@ Public Class ServiceTests
     End Sub
 
     <Fact>
-    Public Sub S3_RoundingGivesARoundedTimeStampAndKeepsTheOriginal()
+    Public Sub RoundingGivesARoundedTimeStampAndKeepsTheOriginal()
         SharedFolder.WriteSettings("18306,True,15~,101")
         service.Start()
         Post(18306, "fobnum=101&eventtype=In")
@@ -126,7 +126,7 @@ Public Class ServiceTests
     End Sub
 
     <Fact>
-    Public Sub S4_RefusalsAnswerWithTheCodesOwnMessages()
+    Public Sub RefusalsAnswerWithTheCodesOwnMessages()
         SharedFolder.WriteSettings("18307,False,0~5551,101")
         service.Start()
         Assert.Contains("You must specify whether you are clocking in or out.", Post(18307, "fobnum=101"))
@@ -140,7 +140,7 @@ Public Class ServiceTests
     End Sub
 
     <Fact>
-    Public Sub S5_NewSettingsFileMovesTheServerToItsPort()
+    Public Sub NewSettingsFileMovesTheServerToItsPort()
         SharedFolder.WriteSettings("18308,False,0~,101")
         service.Start()
         SharedFolder.WriteSettings("18309,False,0~,202")
@@ -158,7 +158,7 @@ Public Class ServiceTests
     End Sub
 
     <Fact>
-    Public Sub S6_EventDateAndTimeGiveTheTimeStamp()
+    Public Sub EventDateAndTimeGiveTheTimeStamp()
         Dim e As New Service1.fobEvent With {.EventDate = "20261218", .EventTime = "134502"}
         Assert.Equal(New DateTime(2026, 12, 18, 13, 45, 2), e.TimeStamp)
     End Sub
